@@ -1,0 +1,28 @@
+using Microsoft.VisualBasic.CompilerServices;
+using Microsoft.VisualBasic;
+using System;
+using System.IO;
+
+namespace Save_File_Converter.Converter
+{
+	public class NDSROM
+	{
+		public static string GetCountryCode(string Filename)
+		{
+			string Result = null;
+			try
+			{
+				FileStream F = new FileStream(Filename, FileMode.Open);
+				BinaryReader B = new BinaryReader(F);
+				// The four bytes at offset 12 of the image are read as its code text.
+				B.BaseStream.Position = 12;
+				Result = System.Text.Encoding.UTF8.GetString(B.ReadBytes(4));
+				F.Close();
+			}
+			catch (Exception)
+			{
+			}
+			return Result;
+		}
+	}
+}
