@@ -7,6 +7,31 @@ namespace Save_File_Converter.Converter
 {
 	public class NDSROM
 	{
+		private string _countrycode;
+		private string _gamename;
+
+		public NDSROM(string CountryCode, string GameName)
+		{
+			_countrycode = CountryCode;
+			_gamename = GameName;
+		}
+
+		public string CountryCode
+		{
+			get
+			{
+				return _countrycode;
+			}
+		}
+
+		public string GameName
+		{
+			get
+			{
+				return _gamename;
+			}
+		}
+
 		public static string GetCountryCode(string Filename)
 		{
 			string Result = null;
