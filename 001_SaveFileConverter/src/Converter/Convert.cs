@@ -39,13 +39,13 @@ namespace Save_File_Converter.Converter
 		}
 
 		/// <summary>
-		/// Every path ends in Resize, so the result always has the target size; a source or target
-		/// pair with no branch yields an empty array padded with zeros to that size.
+		/// Raw targets get the chosen size (0 detects it from the data); .duc and .dsv targets keep
+		/// the length their conversion gives.
 		/// </summary>
 		public static byte[] a(byte[] Input, SaveFormat SourceFormat, SaveFormat TargetFormat, int TargetSize, string GameName = "", string SaveName = "", string SaveDescription = "")
 		{
 			byte[] Result = new byte[0];
-			if (SaveFormat.SaveFormatsEqual(SourceFormat, SaveFormat.RAW))
+			if (SourceFormat.ID.ToUpper().StartsWith("RAW"))
 			{
 				if (SaveFormat.SaveFormatsEqual(TargetFormat, SaveFormat.ARDSMEUSDUC))
 					Result = ToARDSME(Input, GameName, SaveName, SaveDescription);
@@ -73,8 +73,7 @@ namespace Save_File_Converter.Converter
 					Result = ToRAW(Input, SourceFormat, Size(TargetFormat.Length, TargetSize));
 			}
 
-			// Passing 0 as both sizes lets Resize detect the length from the data.
-			return Resize(Result, Size(TargetFormat.Length, TargetSize));
+			return Result;
 		}
 
 		public static byte[] ToRAW(byte[] Input, SaveFormat InputFormat, int Length = 0)
@@ -82,11 +81,12 @@ namespace Save_File_Converter.Converter
 			byte[] Result = null;
 			if (SaveFormat.SaveFormatsEqual(InputFormat, SaveFormat.ARDSMEUSDUC))
 				Result = ARDSME.DUCtoRAW(Input);
-			else if (SaveFormat.SaveFormatsEqual(InputFormat, SaveFormat.RAW))
+			else if (InputFormat.ID.ToUpper().StartsWith("RAW"))
 				Result = Input;
 			else if (SaveFormat.SaveFormatsEqual(InputFormat, SaveFormat.DeSmuMe))
 				Result = DeSmuMe.DSVtoSAV(Input);
-			return Result;
+			// A Length of 0 lets Resize detect the length from the data.
+			return Resize(Result, Length);
 		}
 
 		private static byte[] Resize(byte[] RAW, int TargetLength)
@@ -120,9 +120,8 @@ namespace Save_File_Converter.Converter
 				}
 			}
 
-			// Any LastByte above 524288 is caught here, so the 1 MB branches below never run and
-			// such data keeps its own length.
-			if (LastByte > 524288)
+			// Data running past 1 MB keeps its own length.
+			if (LastByte > 1048576)
 				Result = RAW.Length;
 			else if (LastByte == 1048576)
 				Result = 1048576;
@@ -193,8 +192,8 @@ namespace Save_File_Converter.Converter
 
 				B = new System.IO.BinaryWriter(M);
 				// Each text field is padded with zeros to its full width, so the header is always
-				// 163 bytes: 4+23+1+4+31+2+70+27+1 byte runs, which puts the save data at offset
-				// 163.
+				// 164 bytes: 4+23+1+4+31+2+70+27+1+1 byte runs, which puts the save data at offset
+				// 164.
 				B.Write(0);
 				System.Text.ASCIIEncoding A = new System.Text.ASCIIEncoding();
 				x = 23 - GameName.Length;
@@ -224,9 +223,7 @@ namespace Save_File_Converter.Converter
 				B.Write((byte)0x08);
 				B.Write((byte)0xC0);
 				B.Write(RAW);
-				// The one extra byte past header and data stays zero, because ReadByte returns -1
-				// at end of stream and the cast turns that into 0xFF; check before relying on that
-				// last byte.
+				// Result holds exactly the header and the data.
 				Result = new byte[RAW.Length + 163 + 1];
 
 				// Position is at the end here, so this read copies nothing; the loop after
@@ -247,12 +244,12 @@ namespace Save_File_Converter.Converter
 				int i, ii;
 				System.IO.MemoryStream M = new System.IO.MemoryStream();
 				System.IO.BinaryWriter B = new System.IO.BinaryWriter(M);
-				// Skips the 163-byte header that RAWtoDUC writes and keeps everything after it.
-				int x = 163;
+				// Skips the 164-byte header that RAWtoDUC writes and keeps everything after it.
+				int x = 164;
 				int count = DUC.Length - 1;
 				for (i = x; i <= count; i++)
 					B.Write(DUC[i]);
-				Result = new byte[DUC.Length - 164 + 1];
+				Result = new byte[DUC.Length - 165 + 1];
 
 				M.Read(Result, 0, Result.Length);
 				M.Position = 0L;
