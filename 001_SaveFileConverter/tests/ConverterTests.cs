@@ -1,3 +1,4 @@
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Text;
@@ -75,6 +76,17 @@ namespace Save_File_Converter.Converter.Tests
 			Assert.Equal(0, SizeManager.Size("Auto Detect"));
 			Assert.Equal(512, SizeManager.Size("0.5 KB"));
 			Assert.Equal(1048576, SizeManager.Size("1 MB"));
+			// The sizes are written with a period whatever the culture.
+			CultureInfo culture = CultureInfo.CurrentCulture;
+			CultureInfo.CurrentCulture = new CultureInfo("de-DE");
+			try
+			{
+				Assert.Equal(512, SizeManager.Size("0.5 KB"));
+			}
+			finally
+			{
+				CultureInfo.CurrentCulture = culture;
+			}
 
 			Assert.Equal(5, SaveFormat.InputFormatCollection().Length);
 			Assert.Equal("dsv", SaveFormat.GetByID("DeSmuMe", false).Extension);

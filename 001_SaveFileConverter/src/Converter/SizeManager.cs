@@ -28,7 +28,7 @@ namespace Save_File_Converter.Converter
 				return 0;
 			}
 			string[] SLit = SizeString.Split(' ');
-			Result = Conversions.ToDecimal(SLit[0]);
+			Result = decimal.Parse(SLit[0], System.Globalization.CultureInfo.InvariantCulture);
 			// A string with no space throws here, and an unknown unit leaves the number as plain
 			// bytes.
 			string SType = SLit[1];
