@@ -37,7 +37,7 @@ namespace Save_File_Converter.Converter
 			string Result = null;
 			try
 			{
-				FileStream F = new FileStream(Filename, FileMode.Open);
+				FileStream F = new FileStream(Filename, FileMode.Open, FileAccess.Read);
 				BinaryReader B = new BinaryReader(F);
 				// The four bytes at offset 12 of the image are read as its code text.
 				B.BaseStream.Position = 12;
