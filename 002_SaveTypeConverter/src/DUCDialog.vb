@@ -38,7 +38,7 @@ Public Class DUCDialog
         Dim romlocation As String
         Dim dbinfo As System.IO.FileInfo = New System.IO.FileInfo(gamelocation)
         ' First try swaps the save's extension for .nds, so game.sav gives game.nds.
-        romlocation = dbinfo.Directory.FullName & "/" & dbinfo.Name().Replace(dbinfo.Extension, "") & ".nds"
+        romlocation = dbinfo.Directory.FullName & "/" & System.IO.Path.GetFileNameWithoutExtension(dbinfo.Name()) & ".nds"
         If System.IO.File.Exists(romlocation) Then
             gamecode = Save_File_Converter.Converter.NDSROM.GetCountryCode(romlocation)
         End If

@@ -102,6 +102,9 @@ Public Class WindowTests
         File.Delete(save & ".nds")
         File.WriteAllBytes(Path.Combine(folder, "game.nds"), rom)
         Assert.Equal("Pokemon Diamond", GameNameShown())
+        ' A save with no extension finds game.nds too.
+        Forms.Form1.txtInput.Text = Path.Combine(folder, "game")
+        Assert.Equal("Pokemon Diamond", GameNameShown())
         Forms.Form1 = Nothing
     End Sub
 
