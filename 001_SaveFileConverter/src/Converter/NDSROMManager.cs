@@ -23,10 +23,11 @@ namespace Save_File_Converter.Converter
 		public List<KeyValuePair<string, string>> Collection()
 		{
 			List<KeyValuePair<string, string>> Result = new List<KeyValuePair<string, string>>();
+			HashSet<string> Codes = new HashSet<string>();
 			foreach (string item in File.ReadAllLines(_filename))
 			{
 				string[] nameinfo = item.Split('=');
-				if (nameinfo.Length > 1 && !Result.Exists(x => x.Key == nameinfo[0]))
+				if (nameinfo.Length > 1 && Codes.Add(nameinfo[0]))
 					Result.Add(new KeyValuePair<string, string>(nameinfo[0], nameinfo[1]));
 			}
 			return Result;
