@@ -22,14 +22,14 @@ namespace Save_File_Converter.Converter.Tests
 		public void RawToDucAndBackKeepsTheSaveAndTheNames()
 		{
 			byte[] raw = Save(8192);
-			byte[] duc = Convert.a(raw, SaveFormat.RAW, SaveFormat.ARDSMEUSDUC, 0, "Pokemon", "Slot 1", "Before the boss");
+			byte[] duc = Convert.ToFormat(raw, SaveFormat.RAW, SaveFormat.ARDSMEUSDUC, 0, "Pokemon", "Slot 1", "Before the boss");
 
 			Assert.Equal(164 + 8192, duc.Length);
 			Assert.Equal("Pokemon", Field(duc, 4, 23));
 			Assert.Equal(0xA1, duc[27]);
 			Assert.Equal("Slot 1", Field(duc, 32, 31));
 			Assert.Equal("Before the boss", Field(duc, 65, 70));
-			Assert.Equal(raw, Convert.a(duc, SaveFormat.ARDSMEUSDUC, SaveFormat.RAW, 0));
+			Assert.Equal(raw, Convert.ToFormat(duc, SaveFormat.ARDSMEUSDUC, SaveFormat.RAW, 0));
 			Assert.Equal("Converted Saves", Field(Convert.ToARDSME(raw), 4, 23));
 		}
 
@@ -37,16 +37,16 @@ namespace Save_File_Converter.Converter.Tests
 		public void RawToDeSmuMeAppendsTheFooterAndComesBack()
 		{
 			byte[] raw = Save(8192);
-			byte[] dsv = Convert.a(raw, SaveFormat.RAW, SaveFormat.DeSmuMe, 0);
+			byte[] dsv = Convert.ToFormat(raw, SaveFormat.RAW, SaveFormat.DeSmuMe, 0);
 
 			Assert.Equal(8192 + 122, dsv.Length);
 			Assert.Equal(raw, dsv.Take(8192).ToArray());
 			Assert.StartsWith("|<--Snip above here", Encoding.ASCII.GetString(dsv, 8192, 82));
 			Assert.Equal("|-DESMUME SAVE-|", Encoding.ASCII.GetString(dsv, dsv.Length - 16, 16));
-			Assert.Equal(raw, Convert.a(dsv, SaveFormat.DeSmuMe, SaveFormat.RAW, 0));
+			Assert.Equal(raw, Convert.ToFormat(dsv, SaveFormat.DeSmuMe, SaveFormat.RAW, 0));
 			// .duc and .dsv convert into each other through the raw save.
-			byte[] duc = Convert.a(dsv, SaveFormat.DeSmuMe, SaveFormat.ARDSMEUSDUC, 0);
-			Assert.Equal(dsv, Convert.a(duc, SaveFormat.ARDSMEUSDUC, SaveFormat.DeSmuMe, 0));
+			byte[] duc = Convert.ToFormat(dsv, SaveFormat.DeSmuMe, SaveFormat.ARDSMEUSDUC, 0);
+			Assert.Equal(dsv, Convert.ToFormat(duc, SaveFormat.ARDSMEUSDUC, SaveFormat.DeSmuMe, 0));
 		}
 
 		[Fact]
@@ -54,19 +54,19 @@ namespace Save_File_Converter.Converter.Tests
 		{
 			byte[] raw = Save(8192);
 			// An R4 source is raw data; an R4 target has its fixed 512 KB.
-			byte[] r4 = Convert.a(raw, SaveFormat.R4, SaveFormat.R4, 0);
+			byte[] r4 = Convert.ToFormat(raw, SaveFormat.R4, SaveFormat.R4, 0);
 			Assert.Equal(524288, r4.Length);
 			Assert.Equal(raw, r4.Take(8192).ToArray());
-			Assert.Equal(raw, Convert.a(r4, SaveFormat.M3REAL, SaveFormat.RAW, 8192));
+			Assert.Equal(raw, Convert.ToFormat(r4, SaveFormat.M3REAL, SaveFormat.RAW, 8192));
 
-			Assert.Equal(raw.Take(512), Convert.a(raw, SaveFormat.RAW, SaveFormat.RAW, 512));
-			Assert.Equal(32768, Convert.a(raw, SaveFormat.RAW, SaveFormat.RAW, 32768).Length);
-			Assert.Equal(8192, Convert.a(Save(513), SaveFormat.RAW, SaveFormat.RAW, 0).Length);
-			Assert.Equal(1048576, Convert.a(Save(600000), SaveFormat.RAW, SaveFormat.RAW, 0).Length);
+			Assert.Equal(raw.Take(512), Convert.ToFormat(raw, SaveFormat.RAW, SaveFormat.RAW, 512));
+			Assert.Equal(32768, Convert.ToFormat(raw, SaveFormat.RAW, SaveFormat.RAW, 32768).Length);
+			Assert.Equal(8192, Convert.ToFormat(Save(513), SaveFormat.RAW, SaveFormat.RAW, 0).Length);
+			Assert.Equal(1048576, Convert.ToFormat(Save(600000), SaveFormat.RAW, SaveFormat.RAW, 0).Length);
 			// Trailing 0xFF bytes are unused space and do not count.
 			byte[] erased = Enumerable.Repeat((byte)0xFF, 40000).ToArray();
 			erased[0] = 1;
-			Assert.Equal(512, Convert.a(erased, SaveFormat.RAW, SaveFormat.RAW, 0).Length);
+			Assert.Equal(512, Convert.ToFormat(erased, SaveFormat.RAW, SaveFormat.RAW, 0).Length);
 		}
 
 		[Fact]

@@ -60,14 +60,14 @@ Public Class Form1
             If Save_File_Converter.Converter.SaveFormat.SaveFormatsEqual(targetFormat, Save_File_Converter.Converter.SaveFormat.ARDSMEUSDUC) Then
                 Dim d As New DUCDialog()
                 If d.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    data = Save_File_Converter.Converter.Convert.a(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), d.GameName, d.SaveName, CType(d.SaveDescription, String))
+                    data = Save_File_Converter.Converter.Convert.ToFormat(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), d.GameName, d.SaveName, CType(d.SaveDescription, String))
                 Else
                     ' Cancelling the name dialog does not abort the conversion. It goes ahead with
                     ' the chosen size and empty names.
-                    data = Save_File_Converter.Converter.Convert.a(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), "", "", "")
+                    data = Save_File_Converter.Converter.Convert.ToFormat(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), "", "", "")
                 End If
             Else
-                data = Save_File_Converter.Converter.Convert.a(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), "", "", "")
+                data = Save_File_Converter.Converter.Convert.ToFormat(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), "", "", "")
             End If
             ' Append is False, so an existing file at the chosen path is replaced.
             My.Computer.FileSystem.WriteAllBytes(SaveFileDialog1.FileName, data, False)

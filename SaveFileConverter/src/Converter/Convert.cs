@@ -42,7 +42,7 @@ namespace Save_File_Converter.Converter
 		/// Raw targets get the chosen size (0 detects it from the data); .duc and .dsv targets keep
 		/// the length their conversion gives.
 		/// </summary>
-		public static byte[] a(byte[] Input, SaveFormat SourceFormat, SaveFormat TargetFormat, int TargetSize, string GameName = "", string SaveName = "", string SaveDescription = "")
+		public static byte[] ToFormat(byte[] Input, SaveFormat SourceFormat, SaveFormat TargetFormat, int TargetSize, string GameName = "", string SaveName = "", string SaveDescription = "")
 		{
 			byte[] Result = new byte[0];
 			if (SourceFormat.ID.ToUpper().StartsWith("RAW"))
