@@ -9,7 +9,7 @@ namespace Save_File_Converter.Converter
 	{
 		public static byte[] ToARDSME(byte[] RAW)
 		{
-			return (byte[])ARDSME.RAWtoDUC(RAW);
+			return ARDSME.RAWtoDUC(RAW);
 		}
 
 		public static byte[] ToARDSME(byte[] RAW, string GameName, string SaveName, string SaveDescription)
@@ -98,20 +98,18 @@ namespace Save_File_Converter.Converter
 				return RAW;
 			else
 			{
-				byte[] Result = RAW;
 				// Resize
-				Result = (byte[])Utils.CopyArray(Result, new byte[TargetLength - 1 + 1]);
-				return Result;
+				return (byte[])Utils.CopyArray(RAW, new byte[TargetLength]);
 			}
 		}
 
 		private static int DetectLength(byte[] RAW)
 		{
-			int Result = default(int), LastByte = default(int);
+			int Result = 0, LastByte = 0;
 
 			// Scans back past trailing 0xFF bytes; LastByte ends as the count of bytes up to the
 			// last non-0xFF one, or stays 0 when every byte is 0xFF or the array is empty.
-			for (int i = RAW.Length - 1; i >= 0; i += -1)
+			for (int i = RAW.Length - 1; i >= 0; i--)
 			{
 				if (RAW[i] != 0xFF)
 				{
@@ -161,7 +159,7 @@ namespace Save_File_Converter.Converter
 		{
 			#region "RAW to DUC"
 
-			public static object RAWtoDUC(byte[] RAW)
+			public static byte[] RAWtoDUC(byte[] RAW)
 			{
 				return RAWtoDUC(RAW, "Converted Saves", "Converted Save", "Conversion code by Obrotix, modified by jalrero");
 			}
@@ -171,7 +169,7 @@ namespace Save_File_Converter.Converter
 				byte[] Result = null;
 				System.IO.MemoryStream M = new System.IO.MemoryStream();
 				System.IO.BinaryWriter B;
-				int i, ii;
+				int i;
 				int x;
 				// Empty names get defaults, and longer ones are cut to the width of their fixed
 				// header field.
@@ -208,7 +206,7 @@ namespace Save_File_Converter.Converter
 				for (i = 1; i <= x; i++)
 					B.Write((byte)0x00);
 
-				B.Write(System.Convert.ToInt16(0x0));
+				B.Write((short)0);
 				x = 70 - SaveDescription.Length;
 				B.Write(A.GetBytes(SaveDescription.ToCharArray()));
 				for (i = 1; i <= x; i++)
@@ -224,14 +222,13 @@ namespace Save_File_Converter.Converter
 				B.Write((byte)0xC0);
 				B.Write(RAW);
 				// Result holds exactly the header and the data.
-				Result = new byte[RAW.Length + 163 + 1];
+				Result = new byte[RAW.Length + 164];
 
 				// Position is at the end here, so this read copies nothing; the loop after
 				// rewinding fills Result.
 				M.Read(Result, 0, Result.Length);
 				M.Position = 0L;
-				ii = 0;
-				for (i = ii; i <= Result.Length - 1; i++)
+				for (i = 0; i < Result.Length; i++)
 					Result[i] = (byte)M.ReadByte();
 
 				return Result;
@@ -241,20 +238,17 @@ namespace Save_File_Converter.Converter
 			public static byte[] DUCtoRAW(byte[] DUC)
 			{
 				byte[] Result;
-				int i, ii;
+				int i;
 				System.IO.MemoryStream M = new System.IO.MemoryStream();
 				System.IO.BinaryWriter B = new System.IO.BinaryWriter(M);
 				// Skips the 164-byte header that RAWtoDUC writes and keeps everything after it.
-				int x = 164;
-				int count = DUC.Length - 1;
-				for (i = x; i <= count; i++)
+				for (i = 164; i < DUC.Length; i++)
 					B.Write(DUC[i]);
-				Result = new byte[DUC.Length - 165 + 1];
+				Result = new byte[DUC.Length - 164];
 
 				M.Read(Result, 0, Result.Length);
 				M.Position = 0L;
-				ii = 0;
-				for (i = ii; i <= Result.Length - 1; i++)
+				for (i = 0; i < Result.Length; i++)
 					Result[i] = (byte)M.ReadByte();
 				return Result;
 			}
@@ -267,10 +261,9 @@ namespace Save_File_Converter.Converter
 			{
 				// Drops the last 122 bytes, taken to be the emulator footer; input shorter than
 				// that gives a negative size and throws.
-				byte[] Result = new byte[DSV.Length - 123 + 1];
+				byte[] Result = new byte[DSV.Length - 122];
 				int i;
-				int l = Result.Length - 1;
-				for (i = 0; i <= l; i++)
+				for (i = 0; i < Result.Length; i++)
 					Result[i] = DSV[i];
 				return Result;
 			}
@@ -280,13 +273,11 @@ namespace Save_File_Converter.Converter
 				// The footer comes from an embedded resource and is appended after the save data
 				// unchanged.
 				byte[] Footer = My.Resources.Resources.dsvfooter;
-				byte[] Result = new byte[RAW.Length + (Footer.Length - 1) + 1];
+				byte[] Result = new byte[RAW.Length + Footer.Length];
 				int i;
-				int l = RAW.Length - 1;
-				for (i = 0; i <= l; i++)
+				for (i = 0; i < RAW.Length; i++)
 					Result[i] = RAW[i];
-				int m = Footer.Length - 1;
-				for (i = 0; i <= m; i++)
+				for (i = 0; i < Footer.Length; i++)
 					Result[RAW.Length + i] = Footer[i];
 				return Result;
 			}

@@ -9,17 +9,13 @@ namespace Save_File_Converter.Converter
 	{
 		public static SaveFormat[] InputFormatCollection()
 		{
-			SaveFormat[] Result;
 			// The order here is the order lookups search in, so with duplicate IDs the earliest
 			// entry wins.
-			Result = new SaveFormat[] { RAW, ARDSMEUSDUC, DeSmuMe, R4, M3REAL };
-			return Result;
+			return new SaveFormat[] { RAW, ARDSMEUSDUC, DeSmuMe, R4, M3REAL };
 		}
 		public static SaveFormat[] OutputFormatCollection()
 		{
-			SaveFormat[] Result;
-			Result = new SaveFormat[] { RAW, ARDSMEUSDUC, DeSmuMe, R4, M3REAL };
-			return Result;
+			return new SaveFormat[] { RAW, ARDSMEUSDUC, DeSmuMe, R4, M3REAL };
 		}
 
 		private int _length;

@@ -11,9 +11,7 @@ namespace Save_File_Converter.Converter
 	{
 		public static string[] SizeArray()
 		{
-			string[] Result;
-			Result = new string[] { "Auto Detect", "0.5 KB", "8 KB", "32 KB", "64 KB", "128 KB", "256 KB", "512 KB", "1 MB" };
-			return Result;
+			return new string[] { "Auto Detect", "0.5 KB", "8 KB", "32 KB", "64 KB", "128 KB", "256 KB", "512 KB", "1 MB" };
 		}
 
 		/// <summary>
