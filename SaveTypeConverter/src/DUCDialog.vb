@@ -22,7 +22,7 @@ Public Class DUCDialog
         End Get
     End Property
 
-    Public ReadOnly Property SaveDescription()
+    Public ReadOnly Property SaveDescription() As String
         Get
             Return txtSaveDesc.Text
         End Get
@@ -34,17 +34,17 @@ Public Class DUCDialog
     ''' </summary>
     Private Sub DUCDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim gamecode As String = ""
-        Dim gamelocation As String = Form1.txtInput.Text
+        Dim savelocation As String = Form1.txtInput.Text
         Dim romlocation As String
-        Dim dbinfo As System.IO.FileInfo = New System.IO.FileInfo(gamelocation)
+        Dim savefile As System.IO.FileInfo = New System.IO.FileInfo(savelocation)
         ' First try swaps the save's extension for .nds, so game.sav gives game.nds.
-        romlocation = dbinfo.Directory.FullName & "/" & System.IO.Path.GetFileNameWithoutExtension(dbinfo.Name()) & ".nds"
+        romlocation = savefile.Directory.FullName & "/" & System.IO.Path.GetFileNameWithoutExtension(savefile.Name()) & ".nds"
         If System.IO.File.Exists(romlocation) Then
             gamecode = Save_File_Converter.Converter.NDSROM.GetCountryCode(romlocation)
         End If
         If gamecode = "" Then
             ' Second try appends .nds to the whole file name, so game.sav gives game.sav.nds.
-            romlocation = dbinfo.Directory.FullName & "/" & dbinfo.Name() & ".nds"
+            romlocation = savefile.Directory.FullName & "/" & savefile.Name() & ".nds"
             If System.IO.File.Exists(romlocation) Then
                 gamecode = Save_File_Converter.Converter.NDSROM.GetCountryCode(romlocation)
             End If

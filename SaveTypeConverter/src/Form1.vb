@@ -33,13 +33,12 @@ Public Class Form1
     ''' Returns True at the first format whose ID equals FindID. An empty list gives False.
     ''' </summary>
     Public Function ListContains(ByVal List As List(Of Save_File_Converter.Converter.SaveFormat), ByVal FindID As String) As Boolean
-        Dim val As Boolean = False
         For Each X As Save_File_Converter.Converter.SaveFormat In List
             If X.ID = FindID Then
                 Return True
             End If
         Next
-        Return val
+        Return False
     End Function
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -60,7 +59,7 @@ Public Class Form1
             If Save_File_Converter.Converter.SaveFormat.SaveFormatsEqual(targetFormat, Save_File_Converter.Converter.SaveFormat.ARDSMEUSDUC) Then
                 Dim d As New DUCDialog()
                 If d.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    data = Save_File_Converter.Converter.Convert.ToFormat(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), d.GameName, d.SaveName, CType(d.SaveDescription, String))
+                    data = Save_File_Converter.Converter.Convert.ToFormat(System.IO.File.ReadAllBytes(txtInput.Text), inputFormat, targetFormat, Save_File_Converter.Converter.SizeManager.Size(Save_File_Converter.Converter.SizeManager.SizeArray(cbSize.SelectedIndex)), d.GameName, d.SaveName, d.SaveDescription)
                 Else
                     ' Cancelling the name dialog does not abort the conversion. It goes ahead with
                     ' the chosen size and empty names.
